@@ -48,7 +48,7 @@ Public Class DetectResult
         End Get
     End Property
 
-    Default Public ReadOnly Property Data(ByVal Index As Integer) As DetectData
+    Default Public ReadOnly Property DetectData(ByVal Index As Integer) As DetectData
         Get
             Return mData(Index)
         End Get
