@@ -571,7 +571,7 @@ Public Class FormViewDetect
         Else
             FileFullPath = fName & ".png"
         End If
-        FileFullPath = sPath & "\" & FileFullPath
+        FileFullPath = Path.Combine(sPath, FileFullPath)
         If File.Exists(FileFullPath) Then
             ' If the user answers No, nothing is saved and no message is shown.
             If MsgBox("图表图片已存在，是否要重新保存？", MsgBoxStyle.YesNo, ButtonPrint.Text) = MsgBoxResult.No Then
