@@ -1,7 +1,7 @@
 Public Class FormInput
 
     Private Sub ButtonEntry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEntry.Click
-        InfoStr = TextBoxInfo.Text
+        InfoStr = Join(TextBoxInfo.Lines, vbCrLf)
         SensorNo = TextBoxSensor.Text
         Me.Close()
         ' Both buttons set this, so waiting code resumes after confirm or cancel.
