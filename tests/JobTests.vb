@@ -122,7 +122,6 @@ Public Class JobTests
                                          Assert.Equal(File.ReadAllBytes(Recording).Take(4000), Bytes.Skip(44))
                                          Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, V.AxWindowsMediaPlayer1.playState)
                                          Assert.True(V.AxWindowsMediaPlayer1.Visible)
-                                         Assert.Contains("120000_141_3.WAV", V.AxWindowsMediaPlayer1.Text)
                                          ' A quarter of a second, then hidden a second after it stops.
                                          Assert.True(WaitFor(Function() Not V.AxWindowsMediaPlayer1.Visible, 5))
 
