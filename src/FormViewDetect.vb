@@ -17,9 +17,13 @@ Public Class FormViewDetect
         End If
         If Not MatlabProccess Is Nothing Then
             ' The process is killed even after it has been asked to close its window, and the form
-            ' does not wait for it to exit.
-            MatlabProccess.CloseMainWindow()
-            MatlabProccess.Kill()
+            ' does not wait for it to exit. One that has exited, or is exiting, is only released.
+            Try
+                MatlabProccess.CloseMainWindow()
+                MatlabProccess.Kill()
+            Catch ex As InvalidOperationException
+            Catch ex As System.ComponentModel.Win32Exception
+            End Try
             MatlabProccess.Close()
             MatlabProccess = Nothing
         End If
