@@ -243,9 +243,7 @@ Public Class FormViewDetect
                 Exit For
             End If
         Next
-        ' The AvegAmpV > 0 test looks only at that first seeded amplitude. If it is zero, the
-        ' average, extremes and spread lines are all skipped.
-        If AmpC > 0 And AvegAmpV > 0 Then
+        If AmpC > 0 Then
             For CurrentIndex = DK + 1 To DetectR.CheckCount - 1
                 DetectD = DetectR.DetectData(CurrentIndex)
                 If DetectD.ResultStatus <> 0 Then
