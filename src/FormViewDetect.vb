@@ -577,6 +577,8 @@ Public Class FormViewDetect
         If File.Exists(FileFullPath) Then
             ' If the user answers No, nothing is saved and no message is shown.
             If MsgBox("图表图片已存在，是否要重新保存？", MsgBoxStyle.YesNo, ButtonPrint.Text) = MsgBoxResult.No Then
+                g.Dispose()
+                ScreenBM.Dispose()
                 Exit Sub
             End If
         End If
@@ -593,6 +595,8 @@ Public Class FormViewDetect
             Msg = "图表图片保存失败 " + myException.Message
             MsgBox(Msg, MsgBoxStyle.OkOnly, ButtonPrint.Text)
         End Try
+        g.Dispose()
+        ScreenBM.Dispose()
     End Sub
 
     Private Sub ButtonPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrint.Click
