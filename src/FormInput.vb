@@ -14,6 +14,11 @@ Public Class FormInput
         Me.Close()
         InputOver = 2
     End Sub
+
+    Private Sub FormInput_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        ' Closing the window itself, too, lets FormViewDetect's Load go on.
+        InputOver = 2
+    End Sub
     Private Sub FormInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = "LVR7_" & DetectNo_S & "附加信息"
         ' Cancel clears these, so the next opening starts empty.

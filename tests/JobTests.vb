@@ -51,7 +51,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub ExtraInfo_AsksFirstThenListsSensorAndNotes_OrNothingWhenCancelled()
+    Public Sub ExtraInfo_AsksFirstThenListsSensorAndNotes_OrNothingWhenCancelledOrClosed()
         RunUi(Sub()
                   Dim Folder As String = TwelveItems()
                   Main.CheckBoxInfo.Checked = True
@@ -73,6 +73,9 @@ Public Class JobTests
                                        Assert.Equal("仪器序号：LVR7_141", Lines(V)(0))
                                        Assert.Equal(11, Lines(V).Length)
                                    End Sub)
+                  ' Closed by its window's close box, the dialog lets the view open too.
+                  WhenShown(Of FormInput)(Sub(F) F.Close())
+                  OpenView(Folder, Sub(V) Assert.Equal(11, Lines(V).Length))
               End Sub)
     End Sub
 
