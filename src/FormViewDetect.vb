@@ -559,7 +559,7 @@ Public Class FormViewDetect
 
     End Sub
 
-    Public Sub SvaeGroupBoxPictureScreen(ByRef sPath As String, ByVal fName As String)
+    Public Sub SaveGroupBoxPictureScreen(ByRef sPath As String, ByVal fName As String)
         Dim ScreenBM As New Bitmap(GroupBoxPicture.Size.Width, GroupBoxPicture.Size.Height)
         Dim g As Graphics = Graphics.FromImage(ScreenBM)
         Dim FileFullPath As String
@@ -600,6 +600,6 @@ Public Class FormViewDetect
     End Sub
 
     Private Sub ButtonPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrint.Click
-        SvaeGroupBoxPictureScreen(FormMain.Label_View.Text, CurrentFileName)
+        SaveGroupBoxPictureScreen(FormMain.Label_View.Text, CurrentFileName)
     End Sub
 End Class
