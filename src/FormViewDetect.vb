@@ -6,7 +6,7 @@ Public Class FormViewDetect
     Dim EndP As Integer
     Dim f_max As Single
     Dim PlayRun As Boolean = False
-    Dim MatlabProccess As System.Diagnostics.Process = Nothing
+    Dim MatlabProcess As System.Diagnostics.Process = Nothing
     Dim IsFormDisp As Boolean = False
     Private Sub Exit_Process()
         ' Exit_Process runs both from ButtonExit and from Disposed. The PlayRun and Nothing checks
@@ -15,17 +15,17 @@ Public Class FormViewDetect
             AxWindowsMediaPlayer1.Ctlcontrols.stop()
             PlayRun = False
         End If
-        If Not MatlabProccess Is Nothing Then
+        If Not MatlabProcess Is Nothing Then
             ' The process is killed even after it has been asked to close its window, and the form
             ' does not wait for it to exit. One that has exited, or is exiting, is only released.
             Try
-                MatlabProccess.CloseMainWindow()
-                MatlabProccess.Kill()
+                MatlabProcess.CloseMainWindow()
+                MatlabProcess.Kill()
             Catch ex As InvalidOperationException
             Catch ex As System.ComponentModel.Win32Exception
             End Try
-            MatlabProccess.Close()
-            MatlabProccess = Nothing
+            MatlabProcess.Close()
+            MatlabProcess = Nothing
         End If
         ' Clears the shared detection data and resets InputOver, so the next FormViewDetect starts
         ' without this data.
@@ -411,7 +411,7 @@ Public Class FormViewDetect
         Dim VB2MATLAB As StreamWriter = Nothing
         ' Only one external process runs at a time. A further request is ignored until TimerMatLab
         ' sees the process exit and clears it.
-        If Not MatlabProccess Is Nothing Then
+        If Not MatlabProcess Is Nothing Then
             Exit Sub
         End If
         MatlabOPFile = Application.StartupPath & "\VB2MATLAB.TXT"
@@ -425,10 +425,10 @@ Public Class FormViewDetect
         VB2MATLAB.WriteLine(S)
         VB2MATLAB.Close()
 
-        MatlabProccess = New System.Diagnostics.Process
-        MatlabProccess.StartInfo.FileName = "PE_LVR_DataProcFile.Exe"
-        MatlabProccess.Start()
-        ' Polls once a second, so that MatlabProccess is released after the process exits.
+        MatlabProcess = New System.Diagnostics.Process
+        MatlabProcess.StartInfo.FileName = "PE_LVR_DataProcFile.Exe"
+        MatlabProcess.Start()
+        ' Polls once a second, so that MatlabProcess is released after the process exits.
         TimerMatLab.Enabled = True
 
     End Sub
@@ -527,13 +527,13 @@ Public Class FormViewDetect
     End Sub
 
     Private Sub TimerMatLab_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMatLab.Tick
-        If MatlabProccess Is Nothing Then
+        If MatlabProcess Is Nothing Then
             TimerMatLab.Enabled = False
         Else
-            MatlabProccess.Refresh()
-            If MatlabProccess.HasExited Then
-                MatlabProccess.Close()
-                MatlabProccess = Nothing
+            MatlabProcess.Refresh()
+            If MatlabProcess.HasExited Then
+                MatlabProcess.Close()
+                MatlabProcess = Nothing
                 TimerMatLab.Enabled = False
             End If
         End If
