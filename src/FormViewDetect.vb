@@ -52,7 +52,7 @@ Public Class FormViewDetect
             Select Case (DS.ResultStatus And 7)
                 Case 1
                     ShowColor = Color.Yellow
-                    PositionColor = Color.FromArgb(&H80, &H80, 0)
+                    PositionColor = Color.Olive
                 Case 2 To 3
                     ShowColor = Color.Lime
                     PositionColor = Color.Green
@@ -60,16 +60,14 @@ Public Class FormViewDetect
                     ShowColor = Color.DarkRed
                     PositionColor = Color.Red
                 Case 5
-                    ShowColor = Color.FromArgb(&H80, &H80, 0)
-                    PositionColor = Color.FromArgb(&H80, &H80, 0)
+                    ShowColor = Color.Olive
+                    PositionColor = Color.Olive
                 Case 6 To 7
                     ShowColor = Color.DarkGreen
                     PositionColor = Color.Green
                 Case Else
                     ShowColor = Color.Red
                     PositionColor = Color.Red
-                    If DS.ResultStatus <> 0 Then
-                    End If
             End Select
             ' Slot 0 to 9 is the position inside the ten-bar window. Indexes before StartIndex
             ' fall into slot 0, and slots above 9 match no case, so nothing is drawn for them.
@@ -90,7 +88,7 @@ Public Class FormViewDetect
                     ' The bar's bottom edge stays at y = 318 and it grows upward. A height of 127
                     ' puts the top at 191.
                     PictureTip_0.Location = New Point(PictureTip_0.Location.X, CInt(318 - DispPrc))
-                    PictureTip_0.Size = New Point(PictureTip_0.Size.Width, CInt(DispPrc))
+                    PictureTip_0.Size = New Size(PictureTip_0.Size.Width, CInt(DispPrc))
                     PictureTip_0.Visible = True
                     PictureTip_0.BackColor = ShowColor
                     LabelPercent_0.Text = Format(DS.ValidRatio, "0%")
@@ -98,7 +96,7 @@ Public Class FormViewDetect
                 Case 1
                     LabelNO_02.Text = CStr(StartIndex + 2)
                     PictureTip_1.Location = New Point(PictureTip_1.Location.X, CInt(318 - DispPrc))
-                    PictureTip_1.Size = New Point(PictureTip_1.Size.Width, CInt(DispPrc))
+                    PictureTip_1.Size = New Size(PictureTip_1.Size.Width, CInt(DispPrc))
                     PictureTip_1.Visible = True
                     PictureTip_1.BackColor = ShowColor
                     LabelPercent_1.Text = Format(DS.ValidRatio, "0%")
@@ -106,7 +104,7 @@ Public Class FormViewDetect
                 Case 2
                     LabelNo_03.Text = CStr(StartIndex + 3)
                     PictureTip_2.Location = New Point(PictureTip_2.Location.X, CInt(318 - DispPrc))
-                    PictureTip_2.Size = New Point(PictureTip_2.Size.Width, CInt(DispPrc))
+                    PictureTip_2.Size = New Size(PictureTip_2.Size.Width, CInt(DispPrc))
                     PictureTip_2.Visible = True
                     PictureTip_2.BackColor = ShowColor
                     LabelPercent_2.Text = Format(DS.ValidRatio, "0%")
@@ -114,7 +112,7 @@ Public Class FormViewDetect
                 Case 3
                     LabelNo_04.Text = CStr(StartIndex + 4)
                     PictureTip_3.Location = New Point(PictureTip_3.Location.X, CInt(318 - DispPrc))
-                    PictureTip_3.Size = New Point(PictureTip_3.Size.Width, CInt(DispPrc))
+                    PictureTip_3.Size = New Size(PictureTip_3.Size.Width, CInt(DispPrc))
                     PictureTip_3.Visible = True
                     PictureTip_3.BackColor = ShowColor
                     LabelPercent_3.Text = Format(DS.ValidRatio, "0%")
@@ -122,7 +120,7 @@ Public Class FormViewDetect
                 Case 4
                     LabelNo_05.Text = CStr(StartIndex + 5)
                     PictureTip_4.Location = New Point(PictureTip_4.Location.X, CInt(318 - DispPrc))
-                    PictureTip_4.Size = New Point(PictureTip_4.Size.Width, CInt(DispPrc))
+                    PictureTip_4.Size = New Size(PictureTip_4.Size.Width, CInt(DispPrc))
                     PictureTip_4.Visible = True
                     PictureTip_4.BackColor = ShowColor
                     LabelPercent_4.Text = Format(DS.ValidRatio, "0%")
@@ -130,7 +128,7 @@ Public Class FormViewDetect
                 Case 5
                     LabelNo_06.Text = CStr(StartIndex + 6)
                     PictureTip_5.Location = New Point(PictureTip_5.Location.X, CInt(318 - DispPrc))
-                    PictureTip_5.Size = New Point(PictureTip_5.Size.Width, CInt(DispPrc))
+                    PictureTip_5.Size = New Size(PictureTip_5.Size.Width, CInt(DispPrc))
                     PictureTip_5.Visible = True
                     PictureTip_5.BackColor = ShowColor
                     LabelPercent_5.Text = Format(DS.ValidRatio, "0%")
@@ -138,7 +136,7 @@ Public Class FormViewDetect
                 Case 6
                     LabelNo_07.Text = CStr(StartIndex + 7)
                     PictureTip_6.Location = New Point(PictureTip_6.Location.X, CInt(318 - DispPrc))
-                    PictureTip_6.Size = New Point(PictureTip_6.Size.Width, CInt(DispPrc))
+                    PictureTip_6.Size = New Size(PictureTip_6.Size.Width, CInt(DispPrc))
                     PictureTip_6.Visible = True
                     PictureTip_6.BackColor = ShowColor
                     LabelPercent_6.Text = Format(DS.ValidRatio, "0%")
@@ -146,7 +144,7 @@ Public Class FormViewDetect
                 Case 7
                     LabelNo_08.Text = CStr(StartIndex + 8)
                     PictureTip_7.Location = New Point(PictureTip_7.Location.X, CInt(318 - DispPrc))
-                    PictureTip_7.Size = New Point(PictureTip_7.Size.Width, CInt(DispPrc))
+                    PictureTip_7.Size = New Size(PictureTip_7.Size.Width, CInt(DispPrc))
                     PictureTip_7.Visible = True
                     PictureTip_7.BackColor = ShowColor
                     LabelPercent_7.Text = Format(DS.ValidRatio, "0%")
@@ -154,7 +152,7 @@ Public Class FormViewDetect
                 Case 8
                     LabelNo_09.Text = CStr(StartIndex + 9)
                     PictureTip_8.Location = New Point(PictureTip_8.Location.X, CInt(318 - DispPrc))
-                    PictureTip_8.Size = New Point(PictureTip_8.Size.Width, CInt(DispPrc))
+                    PictureTip_8.Size = New Size(PictureTip_8.Size.Width, CInt(DispPrc))
                     PictureTip_8.Visible = True
                     PictureTip_8.BackColor = ShowColor
                     LabelPercent_8.Text = Format(DS.ValidRatio, "0%")
@@ -162,7 +160,7 @@ Public Class FormViewDetect
                 Case 9
                     LabelNo_10.Text = CStr(StartIndex + 10)
                     PictureTip_9.Location = New Point(PictureTip_9.Location.X, CInt(318 - DispPrc))
-                    PictureTip_9.Size = New Point(PictureTip_9.Size.Width, CInt(DispPrc))
+                    PictureTip_9.Size = New Size(PictureTip_9.Size.Width, CInt(DispPrc))
                     PictureTip_9.Visible = True
                     PictureTip_9.BackColor = ShowColor
                     LabelPercent_9.Text = Format(DS.ValidRatio, "0%")
