@@ -183,14 +183,11 @@ Public Class FormViewDetect
         Dim AmpMinIndex As Integer = 0
         Dim CurrentIndex As Integer
         Dim DK As Integer
-        Dim LK As Integer
-        Dim ZBK As Integer
         Dim k_value As Integer
         Dim MaxDif As Single = 0
         Dim AvegAmpV As Single = 0
         Dim AmpVVar As Single '方差
         Dim StrTemp As String
-        DetectD = New DetectData
         AmpMaxD = New DetectData
         AmpMinD = New DetectData
         Dim ArrInfoStr() As String
@@ -258,10 +255,10 @@ Public Class FormViewDetect
                 End If
             Next
             AvegAmpV = AvegAmpV / AmpC
-            StrTemp = "探测项数：" & CInt(DetectR.CheckCount) & " 项          幅值平均值：" & Format(AvegAmpV, "0.00") & "mV"
+            StrTemp = "探测项数：" & DetectR.CheckCount & " 项          幅值平均值：" & Format(AvegAmpV, "0.00") & "mV"
             ListBox1.Items.Add(StrTemp)
         Else
-            StrTemp = "探测项数：" & CInt(DetectR.CheckCount) & " 项"
+            StrTemp = "探测项数：" & DetectR.CheckCount & " 项"
             ListBox1.Items.Add(StrTemp)
         End If
         StrTemp = "首项探测时间：" & DetectR.FirstDateTime
@@ -274,11 +271,11 @@ Public Class FormViewDetect
         ListBox1.Items.Add("单项探测时长：" & DetectTimeConst(DetectSetV.TestCount And 3) & "   取值算法：" & DetectSetV.AmpVAvegMode)
 
         If DetectR.CZT_FreqWidth > 0 And DetectR.CZT_PointCount > 0 Then
-            ListBox1.Items.Add("CZT 频宽：" & CInt(DetectR.CZT_FreqWidth) & "Hz      CZT 点数：" & CStr(DetectR.CZT_PointCount))
+            ListBox1.Items.Add("CZT 频宽：" & DetectR.CZT_FreqWidth & "Hz      CZT 点数：" & DetectR.CZT_PointCount)
         End If
         ' Converts the gain ratio to decibels. A ratio of 100 shows as 40 dB.
         k_value = CInt(20 * Math.Log10(Get_AmpGainRatio(DetectR.MaxGainIndex)))
-        ListBox1.Items.Add("探测频点：" & Format(DetectSetV.FreqValue, "0.00") & "Hz      放大器增益：" & CStr(k_value) & "dB")
+        ListBox1.Items.Add("探测频点：" & Format(DetectSetV.FreqValue, "0.00") & "Hz      放大器增益：" & k_value & "dB")
 
         If AmpC > 0 And AvegAmpV > 0 Then
             ListBox1.Items.Add("幅值最大点在第 " & Format(AmpMaxIndex + 1, "00") & " 项  幅值：" & Format(AmpMaxD.AmpV, "0.0") & "mV")
@@ -342,15 +339,15 @@ Public Class FormViewDetect
         ' 0, 5, 10, 15 and 20%.
         k_value = CInt(k_value / 4)
         AmpC = 0
-        LabelZB_0.Text = CStr(AmpC) & "%"
+        LabelZB_0.Text = AmpC & "%"
         AmpC = AmpC + k_value
-        LabelZB_1.Text = CStr(AmpC) & "%"
+        LabelZB_1.Text = AmpC & "%"
         AmpC = AmpC + k_value
-        LabelZB_2.Text = CStr(AmpC) & "%"
+        LabelZB_2.Text = AmpC & "%"
         AmpC = AmpC + k_value
-        LabelZB_3.Text = CStr(AmpC) & "%"
+        LabelZB_3.Text = AmpC & "%"
         AmpC = AmpC + k_value
-        LabelZB_4.Text = CStr(AmpC) & "%"
+        LabelZB_4.Text = AmpC & "%"
 
         '如果是多个探测结果，尽量包括所有探测项中幅值最大的结果
         StartP = 0
@@ -419,7 +416,7 @@ Public Class FormViewDetect
         End If
         VB2MATLAB.WriteLine(F_path)
         VB2MATLAB.WriteLine(F_name)
-        S = Format(cFreq, "0.00") & " 2048 50 512 8000 " & CStr(DyInmS)
+        S = Format(cFreq, "0.00") & " 2048 50 512 8000 " & DyInmS
         VB2MATLAB.WriteLine(S)
         VB2MATLAB.Close()
 
@@ -434,7 +431,6 @@ Public Class FormViewDetect
         Dim DetectD As DetectData
         Dim Temp_FN As String
         Dim WavFN As String
-        DetectD = New DetectData
         ' Requests are ignored while a recording is still playing, when Index is past the end, and
         ' when the item has no wave file name.
         If (Not PlayRun) And Index < DetectR.CheckCount Then
@@ -565,7 +561,6 @@ Public Class FormViewDetect
         ' a name with no dot just gets ".png" added.
         Dim index As Integer = InStr(1, fName, ".")
         Dim Msg As String
-        Dim myException As Exception
         If index > 0 Then
             FileFullPath = Mid(fName, 1, index - 1) & ".png"
         Else
@@ -589,7 +584,7 @@ Public Class FormViewDetect
             ScreenBM.Save(FileFullPath)
             Msg = "图表图片保存成功！"
             MsgBox(Msg, MsgBoxStyle.OkOnly, ButtonPrint.Text)
-        Catch myException
+        Catch myException As Exception
             Msg = "图表图片保存失败 " + myException.Message
             MsgBox(Msg, MsgBoxStyle.OkOnly, ButtonPrint.Text)
         End Try
