@@ -21,7 +21,7 @@ Public Class DetectSet
         mAmpVAvegMode = ""
     End Sub
 
-    Public ReadOnly Property TestCount() As Integer
+    Public ReadOnly Property DetectTimeIndex() As Integer
         Get
             Return mData(0)
         End Get

@@ -267,8 +267,8 @@ Public Class FormViewDetect
         ListBox1.Items.Add(StrTemp)
         StrTemp = "结果存储时间：" & DetectR.SaveDateTime
         ListBox1.Items.Add(StrTemp)
-        ' Only the low two bits of TestCount index DetectTimeConst.
-        ListBox1.Items.Add("单项探测时长：" & DetectTimeConst(DetectSetV.TestCount And 3) & "   取值算法：" & DetectSetV.AmpVAvegMode)
+        ' Only the low two bits of DetectTimeIndex pick the DetectTimeConst entry.
+        ListBox1.Items.Add("单项探测时长：" & DetectTimeConst(DetectSetV.DetectTimeIndex And 3) & "   取值算法：" & DetectSetV.AmpVAvegMode)
 
         If DetectR.CZT_FreqWidth > 0 And DetectR.CZT_PointCount > 0 Then
             ListBox1.Items.Add("CZT 频宽：" & DetectR.CZT_FreqWidth & "Hz      CZT 点数：" & DetectR.CZT_PointCount)
