@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class FormMain
 
     ' The full names of the record files, in the order of ListBoxRecords' items.

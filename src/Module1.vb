@@ -1,7 +1,3 @@
-Imports System.Globalization
-Imports System.IO
-Imports System.Text
-
 ''' <summary>
 ''' State shared by the forms, the device's constants and the helpers the decoders and forms call.
 ''' </summary>

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Text
-
 ''' <summary>
 ''' Reads and writes one value of a plain UTF-8 ini file: "[section]" lines, each followed by its
 ''' "key=value" lines.

@@ -3,8 +3,6 @@
 ' There is no sound device: play() reads the WAV header at URL for the recording's length, shows
 ' the file name and length as its text, reports wmppsPlaying and, once that length has passed,
 ' wmppsStopped.
-Imports System.ComponentModel
-Imports System.IO
 
 Namespace Global.WMPLib
     Public Enum WMPPlayState

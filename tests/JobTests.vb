@@ -1,5 +1,3 @@
-Imports System.Text
-
 ''' <summary>
 ''' One test a job of the program, each through FormMain and the forms it opens, as a user drives them.
 ''' </summary>

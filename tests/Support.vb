@@ -1,6 +1,4 @@
-Imports System.Reflection
 Imports System.Runtime.ExceptionServices
-Imports System.Threading
 
 ' The forms share Module1's state, so no two tests may run at once.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>

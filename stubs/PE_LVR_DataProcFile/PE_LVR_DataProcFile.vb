@@ -3,7 +3,6 @@
 ' recording's file name, line 3 "freq frameSize 50 512 sampleRate delay"), loads the recording
 ' (raw 16-bit signed little-endian mono PCM) and, for each whole frame, prints the level at the
 ' detection frequency, waiting delay ms between frames; then it exits.
-Imports System.IO
 
 Module PE_LVR_DataProcFile
 
